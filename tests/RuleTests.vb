@@ -37,7 +37,8 @@ Public Class RuleTests
             Assert.Equal(names(i), panel.AxAgent1.Characters(names(i)).Commands.Voice)
         Next
         For i As Integer = 0 To 3
-            Assert.Throws(Of Collections.Generic.KeyNotFoundException)(Function() Character(names(i)))
+            Dim unloaded As String = names(i)
+            Assert.Throws(Of Collections.Generic.KeyNotFoundException)(Function() Character(unloaded))
         Next
         Assert.True(Character("Basic").Visible)
     End Sub
