@@ -269,15 +269,15 @@ Public Class Form1
 
             Case "paste 1"
                 speak("paste 1")
-                System.Windows.Forms.SendKeys.Send(TextBox1.Text)
+                System.Windows.Forms.SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(TextBox1.Text, "[+^%~(){}]", "{$0}"))
 
             Case "paste 2"
                 speak("paste 2")
-                System.Windows.Forms.SendKeys.Send(TextBox2.Text)
+                System.Windows.Forms.SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(TextBox2.Text, "[+^%~(){}]", "{$0}"))
 
             Case "paste 3"
                 speak("paste 3")
-                System.Windows.Forms.SendKeys.Send(TextBox3.Text)
+                System.Windows.Forms.SendKeys.Send(System.Text.RegularExpressions.Regex.Replace(TextBox3.Text, "[+^%~(){}]", "{$0}"))
 
             Case "copy"
                 speak("copy")
