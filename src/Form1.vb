@@ -686,6 +686,7 @@ Public Class Form1
         On Error Resume Next
         If Not My.Computer.FileSystem.FileExists(DocumentsPath & "\MyNotes1.txt") Then Exit Sub
 
+        TextBox1.Text = "" : TextBox2.Text = "" : TextBox3.Text = ""
         TextBox1.Text = My.Computer.FileSystem.ReadAllText(DocumentsPath & "\MyNotes1.txt")
         TextBox2.Text = My.Computer.FileSystem.ReadAllText(DocumentsPath & "\MyNotes2.txt")
         TextBox3.Text = My.Computer.FileSystem.ReadAllText(DocumentsPath & "\MyNotes3.txt")
