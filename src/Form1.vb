@@ -219,9 +219,9 @@ Public Class Form1
 
     End Sub
 
-    Public Sub speak(ByVal xxx As String)
+    Public Sub speak(ByVal text As String)
         If Form2.CheckBox1.Checked = False Then Exit Sub
-        c.Speak(xxx)
+        c.Speak(text)
     End Sub
 
     Private Sub AxAgent1_Command(ByVal sender As Object, ByVal e As AxAgentObjects._AgentEvents_CommandEvent) Handles AxAgent1.Command
