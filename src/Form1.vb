@@ -460,7 +460,7 @@ Public Class Form1
         lblGoogle.BackColor = System.Drawing.Color.LightGray
     End Sub
 
-    Private Sub lblComputer_MouseMove(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblComputer.MouseHover
+    Private Sub lblComputer_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblComputer.MouseHover
         computerColor()
         On Error Resume Next
         c.Play("lookupright")
