@@ -338,8 +338,8 @@ Public Class Form1
         On Error Resume Next
         Me.Hide()
         keybd_event(VK_LWIN, 0, 0, 0)
-        keybd_event(77, 0, 0, 0)
-        keybd_event(77, 0, KEYEVENTF_KEYUP, 0)
+        keybd_event(Keys.M, 0, 0, 0)
+        keybd_event(Keys.M, 0, KEYEVENTF_KEYUP, 0)
         keybd_event(VK_LWIN, 0, KEYEVENTF_KEYUP, 0)
     End Sub
 
