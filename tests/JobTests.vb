@@ -1,4 +1,4 @@
-' One test for each job of ../shared/JOBS.md that runs in-process.
+' One test for each of the panel's tasks that runs in-process.
 Public Class JobTests
     Inherits PanelTest
 
